@@ -22,6 +22,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class ns_dischargetransfernote_aspx
     Inherits Global.NS_DischargeTransferNote
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -539,7 +540,7 @@ Public Class ns_dischargetransfernote_aspx
         Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
         ' A DBNull user name renders blank. Otherwise the name is proper-cased after "By ", so
         ' "ABC DEF" becomes "By Abc Def".
-        target.SetDataBoundString(0, System.Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, System.Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -981,7 +982,7 @@ Public Class ns_dischargetransfernote_aspx
     Public Sub __DataBind__control60(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, System.Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, System.Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -1098,7 +1099,7 @@ Public Class ns_dischargetransfernote_aspx
         Me.DivChecklist = ctrl
         ctrl.ID = "DivChecklist"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "LGShadow")
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 100%; margin-top: 6px; box-sizing: border-box; padding: 3px; overflow-y: auto; border: 1px 1px 2px; border: 1px solid rgba(171, 177, 180, 0.76);")
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 100%; margin-top: 6px; box-sizing: border-box; padding: 3px; overflow-y: auto; border: 1px solid rgba(171, 177, 180, 0.76);")
         Dim checklist As PlaceHolder
         Dim parser As IParserAccessor = ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                <div class=""SubText"">" & vbCrLf & "                    Checklist" & vbCrLf & "                </div>" & vbCrLf & "                "))
