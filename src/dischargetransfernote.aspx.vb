@@ -126,7 +126,7 @@ Partial Public Class NS_DischargeTransferNote
 
                     If IsDBNull(dt.Rows(i)("EntryDate")) = False Then
                         PageMode = "E"
-                        If IsDBNull(dt.Rows(i)("EntryDate")) = False Then
+                        If IsDBNull(dt.Rows(i)("EntryDate")) = False AndAlso Not IsPostBack Then
                             TxtCheckoutDate.Value = _genFun.GetDateString(CDate(dt.Rows(i)("EntryDate")), "dd/MM/yyyy hh:mm:ss tt")
                         End If
                         _genFun.RunScript(Me, "$('#btnShowVitals').show();", True)

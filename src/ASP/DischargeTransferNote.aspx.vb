@@ -1293,6 +1293,8 @@ Public Class ns_dischargetransfernote_aspx
         ' The culture is set before any control exists, so the later data-binding formats ("dd MMM
         ' yyyy", "tt" and the date separator) use it.
         Me.InitializeCulture()
+        ' The <pages enableEventValidation> setting of web.config, which the ASP.NET compiler applies here.
+        __ctrl.EnableEventValidation = CType(System.Web.Configuration.WebConfigurationManager.GetSection("system.web/pages"), System.Web.Configuration.PagesSection).EnableEventValidation
         Dim form As HtmlForm = Me.__BuildControlDischargeNotes()
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(form)
