@@ -191,8 +191,8 @@ Partial Public Class NS_DischargeTransferNote
                     strGender = strGender & dtPtList.Rows(0).Item("PTN_DAYAGE") & "D"
                 End If
 
-                Div_Patient_Name.InnerHtml = strPtName & "&nbsp;,&nbsp;  <span>" & strGender & "</span>"
-                div_Doctor.InnerHtml = IIf(IsDBNull(dtPtList.Rows(0).Item("LastVisitedDoctor")), "", "Dr. " & dtPtList.Rows(0).Item("LastVisitedDoctor"))
+                Div_Patient_Name.InnerHtml = HttpUtility.HtmlEncode(strPtName) & "&nbsp;,&nbsp;  <span>" & strGender & "</span>"
+                div_Doctor.InnerText = IIf(IsDBNull(dtPtList.Rows(0).Item("LastVisitedDoctor")), "", "Dr. " & dtPtList.Rows(0).Item("LastVisitedDoctor"))
 
             End If
             Dim theDate As New DateTime

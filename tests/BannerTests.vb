@@ -17,6 +17,14 @@ Public Class BannerTests
     End Sub
 
     <Fact>
+    Public Sub NamesAreShownAsText()
+        PageSite.Exec("INSERT INTO patient VALUES ('P-B3', 'BABY OF RANI & RAJ', 'F', 0, 0, 2, 'SEAN O''BRIEN')")
+        Dim page As String = PageSite.Flat(New PageSite().Open("P-B3", "IP-B3"))
+        Assert.Contains(">Baby Of Rani &amp; Raj&nbsp;,&nbsp; <span>Female 2D</span></div>", page)
+        Assert.Contains(">Dr. SEAN O&#39;BRIEN</div>", page)
+    End Sub
+
+    <Fact>
     Public Sub AnUnknownPatientStillRendersAndTheFailureIsLogged()
         Dim page As String = New PageSite().Open("P-UNKNOWN", "IP-UNKNOWN")
         Assert.Contains("id=""Div_Patient_ID"" style=""font-weight: bold;"">P-UNKNOWN</div>", page)
