@@ -89,7 +89,7 @@ Partial Public Class NS_DischargeTransferNote
 
                             rdo.ID = "chks_" + (i + l).ToString + "_" + i.ToString
                             rdo.CssClass = "checkclass"
-                            rdo.GroupName = "chkGrp"
+                            rdo.GroupName = "chkGrp_" + i.ToString
 
                             rdo.Text = vallist(l).ToString
 
@@ -214,8 +214,8 @@ Partial Public Class NS_DischargeTransferNote
 
 
                     If Not IsDBNull(dtIpList.Rows(0).Item("RMC_DESC")) Then Div_Room.InnerText = dtIpList.Rows(0).Item("RMC_DESC") Else Div_Room.InnerText = ""
+                    divLbl_AdmitDate.InnerHtml = _genFun.GetDateString(CDate(dtIpList.Rows(0).Item("Admission_Date")), "dd/MM/yyyy hh:mm:ss tt")
                 End If
-                divLbl_AdmitDate.InnerHtml = _genFun.GetDateString(CDate(dtIpList.Rows(0).Item("Admission_Date")), "dd/MM/yyyy hh:mm:ss tt")
             End If
 
             dtVitals = objDichargesummaryBLL.LoadVitals(Request("IpNo"))

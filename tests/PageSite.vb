@@ -9,10 +9,10 @@ Public Class PageSite
     Private Url As String
 
     Shared Sub New()
-        ' Once for the run: empty tables, and the discharge checklist (items 1 to 3 of type "D").
+        ' Once for the run: empty tables, and the discharge checklist (items 1 to 3 and 5 of type "D").
         Exec("TRUNCATE patient, inpatient, app_user, vitals, discharge_summary, dn_parameter, discharge_tran_note, discharge_tran_note_det RESTART IDENTITY")
-        Exec("INSERT INTO dn_parameter (pcn_type, pcn_desc, pcc_descvalue) VALUES ('D', @p0, NULL), ('D', @p1, @p2), ('D', @p3, NULL), ('X', @p4, NULL)",
-             "Discharge advice explained", "Mode of transport", "Ambulance|Car|Walk", "Belongings returned", "Not a discharge item")
+        Exec("INSERT INTO dn_parameter (pcn_type, pcn_desc, pcc_descvalue) VALUES ('D', @p0, NULL), ('D', @p1, @p2), ('D', @p3, NULL), ('X', @p4, NULL), ('D', @p5, @p6)",
+             "Discharge advice explained", "Mode of transport", "Ambulance|Car|Walk", "Belongings returned", "Not a discharge item", "Diet", "Normal|Soft")
         Exec("INSERT INTO app_user VALUES ('NURSE1', 'mary jones')")
     End Sub
 
