@@ -28,9 +28,9 @@ Partial Public Class NS_DischargeTransferNote
 
     Private Sub load_RevisitDate()
         Dim objIPDBLL As New IPDischargeBLL
-        Dim dtResult As New DataTable
+        Dim dtResult As DataTable
         Dim strRevisit As String = ""
-        Dim strTemp As String = ""
+        Dim strReviewUnit As String = ""
 
         dtResult = objIPDBLL.GetDischargeSummary(Request("Pt_no"), Request("IPNO"), 0, False)
         If dtResult IsNot Nothing AndAlso dtResult.Rows.Count > 0 Then
@@ -39,13 +39,13 @@ Partial Public Class NS_DischargeTransferNote
             End If
             If Not IsDBNull(dtResult.Rows(0).Item("DSN_REVIEWDAYS")) AndAlso dtResult.Rows(0).Item("DSN_REVIEWDAYS").ToString <> "0" Then
                 If Not IsDBNull(dtResult.Rows(0).Item("DSN_REVIEWTYPE")) AndAlso dtResult.Rows(0).Item("DSN_REVIEWTYPE").ToString = 0 Then
-                    strTemp = "Days"
+                    strReviewUnit = "Days"
                 ElseIf Not IsDBNull(dtResult.Rows(0).Item("DSN_REVIEWTYPE")) AndAlso dtResult.Rows(0).Item("DSN_REVIEWTYPE").ToString = 1 Then
-                    strTemp = "Weeks"
+                    strReviewUnit = "Weeks"
                 Else
-                    strTemp = "Months"
+                    strReviewUnit = "Months"
                 End If
-                If strTemp <> "" Then strRevisit = "Review after " & dtResult.Rows(0).Item("DSN_REVIEWDAYS").ToString & " " & strTemp
+                If strReviewUnit <> "" Then strRevisit = "Review after " & dtResult.Rows(0).Item("DSN_REVIEWDAYS").ToString & " " & strReviewUnit
                 lblRevisit.InnerText = strRevisit
             End If
         End If
@@ -53,8 +53,7 @@ Partial Public Class NS_DischargeTransferNote
 
     Private Sub Load_DischargeChecklist()
         Dim objPreCathBLL As New PreCatherizationBLL
-        Dim dt As New DataTable
-        Dim temp As StringBuilder = New StringBuilder
+        Dim dt As DataTable
         Dim vallist() As String
         Dim tb As New HtmlTable
         tb.Attributes.Add("width", "100%")
@@ -74,13 +73,11 @@ Partial Public Class NS_DischargeTransferNote
 
                 cell1 = New HtmlTableCell()
                 If Not IsDBNull(dt.Rows(i)("PCC_DESCVALUE")) Then
-                    Dim mainDiv As HtmlGenericControl = New HtmlGenericControl("ul")
-                    mainDiv.ID = "ULelem_" + i.ToString
-                    mainDiv.Attributes.Add("style", "list-style-type: none;padding-left:0px;line-height:20px;list-style-position: inside")
+                    Dim optionList As HtmlGenericControl = New HtmlGenericControl("ul")
+                    optionList.ID = "ULelem_" + i.ToString
+                    optionList.Attributes.Add("style", "list-style-type: none;padding-left:0px;line-height:20px;list-style-position: inside")
 
-                    Dim rdoValueString As String
-                    rdoValueString = dt.Rows(i)("PCC_DESCVALUE").ToString
-                    vallist = rdoValueString.Split("|")
+                    vallist = dt.Rows(i)("PCC_DESCVALUE").ToString.Split("|")
                     If vallist.Length > 1 Then
                         For l As Integer = 0 To vallist.Length - 1
                             Dim childelem As HtmlGenericControl = New HtmlGenericControl("li")
@@ -91,19 +88,19 @@ Partial Public Class NS_DischargeTransferNote
                             rdo.CssClass = "checkclass"
                             rdo.GroupName = "chkGrp_" + i.ToString
 
-                            rdo.Text = vallist(l).ToString
+                            rdo.Text = vallist(l)
 
-                            If vallist(l).ToString = dt.Rows(i)("DNCVALUE").ToString Then  'DNCVALUE
+                            If vallist(l) = dt.Rows(i)("DNCVALUE").ToString Then  'DNCVALUE
                                 rdo.Checked = True
                             Else
                                 rdo.Checked = False
                             End If
                             childelem.Controls.Add(rdo)
-                            mainDiv.Controls.Add(childelem)
+                            optionList.Controls.Add(childelem)
                         Next
                     End If
 
-                    cell1.Controls.Add(mainDiv)
+                    cell1.Controls.Add(optionList)
                 Else
                     cell1 = New HtmlTableCell()
                     cell1.Attributes.Add("style", "width: 50%;")
@@ -149,22 +146,19 @@ Partial Public Class NS_DischargeTransferNote
     Private Sub LoadPatientInfo()
         Dim objPtBLL As New PatientBLL
         Dim objIpBLL As New InPatientBLL
-        Dim objPreCathBLL As New PreCatherizationBLL
 
 
         Dim strGender As String = ""
         Dim strPtName As String
-        Dim dtPtList As New DataTable
-        Dim dtIpList As New DataTable
-        Dim IpNo, PtNo, DoctorCode As String
-        Dim AdmitDate, BedNumber, Room, Roomtype, NursingStation As String
-        Dim objDichargesummaryBLL As New DischargeTransNotesBll
-        Dim dtVitals As New DataTable
+        Dim dtPtList As DataTable
+        Dim dtIpList As DataTable
+        Dim IpNo, PtNo As String
+        Dim BedNumber, Roomtype, NursingStation As String
+        Dim objDischargeTransNotesBLL As New DischargeTransNotesBll
+        Dim dtVitals As DataTable
 
         PtNo = Request("Pt_No")
         IpNo = Request("IpNo")
-        AdmitDate = Request("AdmitDate")
-        DoctorCode = Request("DoCode")
         Try
 
             If PtNo.Length > 0 Then
@@ -195,13 +189,6 @@ Partial Public Class NS_DischargeTransferNote
                 div_Doctor.InnerText = IIf(IsDBNull(dtPtList.Rows(0).Item("LastVisitedDoctor")), "", "Dr. " & dtPtList.Rows(0).Item("LastVisitedDoctor"))
 
             End If
-            Dim theDate As New DateTime
-
-
-            Dim isdurgActive As Boolean
-            theDate = Nothing
-            Dim objgenFun As New GenFunction
-            isdurgActive = False
             If IpNo.Length > 0 Then
                 dtIpList = objIpBLL.GetPatientBedInfoById(IpNo, "DT")
                 If dtIpList.Rows.Count > 0 Then
@@ -218,7 +205,7 @@ Partial Public Class NS_DischargeTransferNote
                 End If
             End If
 
-            dtVitals = objDichargesummaryBLL.LoadVitals(Request("IpNo"))
+            dtVitals = objDischargeTransNotesBLL.LoadVitals(Request("IpNo"))
             If dtVitals IsNot Nothing Or dtVitals.Rows.Count > 0 Then
                 rptVitals1.DataSource = dtVitals
                 rptVitals1.DataBind()
@@ -227,8 +214,7 @@ Partial Public Class NS_DischargeTransferNote
             End If
 
         Catch ex As Exception
-            Dim objGen As GenFunction = New GenFunction
-            objGen.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -237,13 +223,11 @@ Partial Public Class NS_DischargeTransferNote
     End Sub
 
     Public Sub SaveDetails()
-        Dim dt As New DataTable
-        Dim objDatntbll As New DischargeTransNotesBll
-        Dim objDischargeentities As DischargeTranNoteDet
-        Dim objcaseIPList As New List(Of DischargeTranNoteDet)
+        Dim objDischargeTransNotesBLL As New DischargeTransNotesBll
+        Dim objDischargeTranDet As DischargeTranNoteDet
+        Dim objDischargeTranDetList As New List(Of DischargeTranNoteDet)
         Dim issave As Boolean
-        Dim tb As New HtmlTable
-        Dim dt_Data As New DataTable
+        Dim tb As HtmlTable
         Dim objDischargeDTO As New DischargeTranNotesDto
         Try
             objDischargeDTO.IP_NO = Request("IpNo")
@@ -266,23 +250,19 @@ Partial Public Class NS_DischargeTransferNote
             tb = CType(placeHoldCath.FindControl("TabMastCathDetails"), HtmlTable)
             If Not IsNothing(tb) Then
                 For i As Integer = 0 To tb.Controls.Count - 1
-                    objDischargeentities = New DischargeTranNoteDet
-                    Dim hdn As New HiddenField
-                    hdn = CType(tb.Controls(i).FindControl("HdnPCNSLNo_" + i.ToString), HiddenField)
-                    objDischargeentities.PCN_SLNO = hdn.Value
+                    objDischargeTranDet = New DischargeTranNoteDet
+                    Dim hdn As HiddenField = CType(tb.Controls(i).FindControl("HdnPCNSLNo_" + i.ToString), HiddenField)
+                    objDischargeTranDet.PCN_SLNO = hdn.Value
 
-                    Dim mainDiv As Control = tb.Controls(i).FindControl("ULelem_" + i.ToString)
-                    Dim strPCNText As List(Of String) = New List(Of String)()
-                    Dim strPCNValue As List(Of String) = New List(Of String)()
-                    Dim strPCNCHECKSTATUS = ""
-                    If mainDiv IsNot Nothing Then
-                        For k As Integer = 0 To mainDiv.Controls.Count - 1
-                            Dim rdo As RadioButton = CType(mainDiv.Controls(k).FindControl("chks_" + (i + k).ToString + "_" + i.ToString), RadioButton)
+                    Dim optionList As Control = tb.Controls(i).FindControl("ULelem_" + i.ToString)
+                    If optionList IsNot Nothing Then
+                        For k As Integer = 0 To optionList.Controls.Count - 1
+                            Dim rdo As RadioButton = CType(optionList.Controls(k).FindControl("chks_" + (i + k).ToString + "_" + i.ToString), RadioButton)
 
                             If rdo.Checked Then
-                                If k <= mainDiv.Controls.Count - 1 Then
-                                    objDischargeentities.Values = rdo.Text
-                                    objDischargeentities.Verify = "Y"
+                                If k <= optionList.Controls.Count - 1 Then
+                                    objDischargeTranDet.Values = rdo.Text
+                                    objDischargeTranDet.Verify = "Y"
                                 End If
                             End If
                         Next
@@ -290,19 +270,19 @@ Partial Public Class NS_DischargeTransferNote
                     Dim chk As CheckBox = CType(placeHoldCath.FindControl("chks_" + i.ToString), CheckBox)
                     If chk IsNot Nothing Then
                         If chk.Checked Then
-                            objDischargeentities.Values = chk.Text  'ParaDesc from DNParameter master
-                            objDischargeentities.Verify = "Y"
+                            objDischargeTranDet.Values = chk.Text  'ParaDesc from DNParameter master
+                            objDischargeTranDet.Verify = "Y"
                         End If
                     End If
-                    objDischargeentities.US_CODE = Session("UserCode")   'Add User Code 
-                    objcaseIPList.Add(objDischargeentities)
+                    objDischargeTranDet.US_CODE = Session("UserCode")   'Add User Code 
+                    objDischargeTranDetList.Add(objDischargeTranDet)
                 Next
             End If
 
-            objDischargeDTO.dischargeTranDetList = objcaseIPList
+            objDischargeDTO.dischargeTranDetList = objDischargeTranDetList
 
 
-            issave = objDatntbll.SaveEditDischargeTransNotes(objDischargeDTO, PageMode)
+            issave = objDischargeTransNotesBLL.SaveEditDischargeTransNotes(objDischargeDTO, PageMode)
             If issave Then
                 _genFun.RunScript(Me, "ShowSuccess();", True)
                 _genFun.RunScript(Me, "$('#btnShowVitals').show();", True)
