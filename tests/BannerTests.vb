@@ -1,4 +1,4 @@
-''' <summary>Job 1: the patient banner.</summary>
+''' <summary>The patient banner.</summary>
 Public Class BannerTests
 
     <Fact>

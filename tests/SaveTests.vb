@@ -1,4 +1,4 @@
-''' <summary>Job 5, Save, and job 6's head script.</summary>
+''' <summary>Save, and the head script that "Go to Previous" uses.</summary>
 Public Class SaveTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 2, 3 and 4: the vitals history, the review date and the discharge checklist.</summary>
+''' <summary>The vitals history, the review date and the discharge checklist.</summary>
 Public Class VitalsReviewChecklistTests
 
     <Fact>
